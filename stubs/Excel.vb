@@ -1,0 +1,172 @@
+' Stand-in for Microsoft Excel's interop (Microsoft.Office.Interop.Excel): Excel is a host program
+' and there is no COM here. It keeps the cells of each new workbook's sheet with their marks; when
+' it is made Visible it writes the newest sheet as text, a cell a line (address, value, marks), to
+' a file in the temp folder and prints that file's path on standard output.
+Imports System.Collections.Generic
+Imports System.IO
+Imports System.Text
+
+Namespace Microsoft.Office.Interop.Excel
+
+    Public Enum XlWindowState
+        xlMaximized = 1
+        xlMinimized = 2
+        xlNormal = 3
+    End Enum
+
+    Public Class Application
+        Public Property WindowState As XlWindowState = XlWindowState.xlNormal
+        Public ReadOnly Property Workbooks As New Workbooks
+        Private _Visible As Boolean
+
+        Public Property Visible As Boolean
+            Get
+                Return _Visible
+            End Get
+            Set(value As Boolean)
+                _Visible = value
+                If value AndAlso Workbooks.Items.Count > 0 Then
+                    Dim SheetFile As String = Path.Combine(Path.GetTempPath(), "excel-" & Guid.NewGuid.ToString("N") & ".txt")
+                    File.WriteAllText(SheetFile, Workbooks.Items(Workbooks.Items.Count - 1).Worksheets(1).ToText())
+                    Console.WriteLine(SheetFile)
+                End If
+            End Set
+        End Property
+    End Class
+
+    Public Class Workbooks
+        Friend ReadOnly Items As New List(Of Workbook)
+
+        Public Function Add() As Workbook
+            Dim Book As New Workbook
+            Items.Add(Book)
+            Return Book
+        End Function
+    End Class
+
+    Public Class Workbook
+        Private ReadOnly Sheet As New Worksheet
+
+        Public ReadOnly Property Worksheets(Index As Integer) As Worksheet
+            Get
+                If Index <> 1 Then Throw New ArgumentOutOfRangeException(NameOf(Index))
+                Return Sheet
+            End Get
+        End Property
+    End Class
+
+    Public Class Cell
+        Public Address As String
+        Public Value As Object
+        Public Bold As Boolean
+        Public Italic As Boolean
+        Public Color As Integer?
+        Public InteriorColor As Integer?
+    End Class
+
+    Public Class Worksheet
+        ''' <summary>The cells in the order they were first written.</summary>
+        Public ReadOnly Cells As New List(Of Cell)
+
+        ''' <summary>A cell such as "B3", or a whole row such as "1:1" (its cells written so far).</summary>
+        Public Function Range(Address As String) As Range
+            Dim Parts() As String = Address.Split(":"c)
+            If Parts.Length = 2 AndAlso Parts(0) = Parts(1) AndAlso Integer.TryParse(Parts(0), Nothing) Then
+                Return New Range(Cells.FindAll(Function(c) c.Address.TrimStart("ABCDEFGHIJKLMNOPQRSTUVWXYZ".ToCharArray) = Parts(0)))
+            End If
+            Dim Found As Cell = Cells.Find(Function(c) c.Address = Address)
+            If Found Is Nothing Then
+                Found = New Cell With {.Address = Address}
+                Cells.Add(Found)
+            End If
+            Return New Range(New List(Of Cell) From {Found})
+        End Function
+
+        Public Function ToText() As String
+            Dim Text As New StringBuilder
+            For Each c As Cell In Cells
+                Text.Append(c.Address & vbTab & Convert.ToString(c.Value))
+                If c.Bold Then Text.Append(vbTab & "bold")
+                If c.Italic Then Text.Append(vbTab & "italic")
+                If c.Color.HasValue Then Text.Append(vbTab & "color=" & c.Color.Value)
+                If c.InteriorColor.HasValue Then Text.Append(vbTab & "interior=" & c.InteriorColor.Value)
+                Text.AppendLine()
+            Next
+            Return Text.ToString
+        End Function
+    End Class
+
+    Public Class Range
+        Private ReadOnly Cells As List(Of Cell)
+        Public ReadOnly Property Font As Font
+        Public ReadOnly Property Interior As Interior
+
+        Friend Sub New(Cells0 As List(Of Cell))
+            Cells = Cells0
+            Font = New Font(Cells0)
+            Interior = New Interior(Cells0)
+        End Sub
+
+        Public Property Value As Object
+            Get
+                Return Cells(0).Value
+            End Get
+            Set(value As Object)
+                Cells.ForEach(Sub(c) c.Value = value)
+            End Set
+        End Property
+    End Class
+
+    Public Class Font
+        Private ReadOnly Cells As List(Of Cell)
+
+        Friend Sub New(Cells0 As List(Of Cell))
+            Cells = Cells0
+        End Sub
+
+        Public Property Bold As Boolean
+            Get
+                Return Cells.TrueForAll(Function(c) c.Bold)
+            End Get
+            Set(value As Boolean)
+                Cells.ForEach(Sub(c) c.Bold = value)
+            End Set
+        End Property
+
+        Public Property Italic As Boolean
+            Get
+                Return Cells.TrueForAll(Function(c) c.Italic)
+            End Get
+            Set(value As Boolean)
+                Cells.ForEach(Sub(c) c.Italic = value)
+            End Set
+        End Property
+
+        Public Property Color As Integer
+            Get
+                Return Cells(0).Color.GetValueOrDefault
+            End Get
+            Set(value As Integer)
+                Cells.ForEach(Sub(c) c.Color = value)
+            End Set
+        End Property
+    End Class
+
+    Public Class Interior
+        Private ReadOnly Cells As List(Of Cell)
+
+        Friend Sub New(Cells0 As List(Of Cell))
+            Cells = Cells0
+        End Sub
+
+        Public Property Color As Integer
+            Get
+                Return Cells(0).InteriorColor.GetValueOrDefault
+            End Get
+            Set(value As Integer)
+                Cells.ForEach(Sub(c) c.InteriorColor = value)
+            End Set
+        End Property
+    End Class
+
+End Namespace
