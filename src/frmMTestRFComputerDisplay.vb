@@ -318,11 +318,14 @@ Public Class frmMTestRFComputerDisplay
         RunTRD = True
     End Sub
     Public Sub StopSample()
-        ' Cleared first so the loop stops taking new passes. The sleep then gives a pass already
-        ' running time to end before the caller disconnects the LabJack.
+        ' Cleared first so the loop stops taking new passes. The wait then gives a pass already
+        ' running time to end before the caller disconnects the LabJack. It serves the pass's
+        ' Invoke calls meanwhile: a pass waiting on this thread could not end while it only slept.
         RunTRD = False
-
-        Thread.Sleep(SE.WINDOW * 2)
+        Dim WaitUntil As Date = Now.AddMilliseconds(SE.WINDOW * 2)
+        Do While Now < WaitUntil
+            Application.DoEvents()
+        Loop
     End Sub
     Public Sub RestartSample()
         RunTRD = False
