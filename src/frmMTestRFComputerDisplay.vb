@@ -27,7 +27,7 @@ Public Class frmMTestRFComputerDisplay
         J.Location = My.Settings.JournalLocation
         Me.Location = My.Settings.MainLocation
         VL.Location = My.Settings.LimitLocation
-        VL.Size = My.Settings.LimitSize
+        VL.ClientSize = My.Settings.LimitSize
         SE.UNIT = My.Settings.Unit
         J.ACTIVE = My.Settings.ShowJournal
         VL.ACTIVE = My.Settings.ShowLimit
@@ -40,7 +40,7 @@ Public Class frmMTestRFComputerDisplay
         My.Settings.JournalLocation = J.Location
         My.Settings.MainLocation = Me.Location
         My.Settings.LimitLocation = VL.Location
-        My.Settings.LimitSize = VL.Size
+        My.Settings.LimitSize = VL.ClientSize
         My.Settings.Unit = SE.UNIT
         My.Settings.ShowJournal = J.ACTIVE
         My.Settings.ShowLimit = VL.ACTIVE

@@ -27,7 +27,7 @@ Public Class StartTests
             Assert.Equal(New Point(10, 20), Main.Location)
             Assert.Equal(New Point(700, 30), Main.J.Location)
             Assert.Equal(New Point(300, 400), Main.VL.Location)
-            Assert.Equal(New Size(250, 150), Main.VL.Size)
+            Assert.Equal(New Size(250, 150), Main.VL.ClientSize)
             Assert.True(Main.J.Visible)
             Assert.True(Main.JournalToolStripMenuItem.Checked)
             Assert.False(Main.VL.Visible)
