@@ -103,14 +103,11 @@ Namespace Microsoft.Office.Interop.Excel
 
         Friend Sub New(Cells0 As List(Of Cell))
             Cells = Cells0
-            Font = New Font(Cells0)
-            Interior = New Interior(Cells0)
+            Font = New Font With {.Cells = Cells0}
+            Interior = New Interior With {.Cells = Cells0}
         End Sub
 
-        Public Property Value As Object
-            Get
-                Return Cells(0).Value
-            End Get
+        Public WriteOnly Property Value As Object
             Set(value As Object)
                 Cells.ForEach(Sub(c) c.Value = value)
             End Set
@@ -118,34 +115,21 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Font
-        Private ReadOnly Cells As List(Of Cell)
+        Friend Cells As List(Of Cell)
 
-        Friend Sub New(Cells0 As List(Of Cell))
-            Cells = Cells0
-        End Sub
-
-        Public Property Bold As Boolean
-            Get
-                Return Cells.TrueForAll(Function(c) c.Bold)
-            End Get
+        Public WriteOnly Property Bold As Boolean
             Set(value As Boolean)
                 Cells.ForEach(Sub(c) c.Bold = value)
             End Set
         End Property
 
-        Public Property Italic As Boolean
-            Get
-                Return Cells.TrueForAll(Function(c) c.Italic)
-            End Get
+        Public WriteOnly Property Italic As Boolean
             Set(value As Boolean)
                 Cells.ForEach(Sub(c) c.Italic = value)
             End Set
         End Property
 
-        Public Property Color As Integer
-            Get
-                Return Cells(0).Color.GetValueOrDefault
-            End Get
+        Public WriteOnly Property Color As Integer
             Set(value As Integer)
                 Cells.ForEach(Sub(c) c.Color = value)
             End Set
@@ -153,16 +137,9 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Interior
-        Private ReadOnly Cells As List(Of Cell)
+        Friend Cells As List(Of Cell)
 
-        Friend Sub New(Cells0 As List(Of Cell))
-            Cells = Cells0
-        End Sub
-
-        Public Property Color As Integer
-            Get
-                Return Cells(0).InteriorColor.GetValueOrDefault
-            End Get
+        Public WriteOnly Property Color As Integer
             Set(value As Integer)
                 Cells.ForEach(Sub(c) c.InteriorColor = value)
             End Set
