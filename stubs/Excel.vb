@@ -17,17 +17,12 @@ Namespace Microsoft.Office.Interop.Excel
     Public Class Application
         Public Property WindowState As XlWindowState = XlWindowState.xlNormal
         Public ReadOnly Property Workbooks As New Workbooks
-        Private _Visible As Boolean
 
-        Public Property Visible As Boolean
-            Get
-                Return _Visible
-            End Get
+        Public WriteOnly Property Visible As Boolean
             Set(value As Boolean)
-                _Visible = value
-                If value AndAlso Workbooks.Items.Count > 0 Then
+                If value AndAlso Workbooks.Newest IsNot Nothing Then
                     Dim SheetFile As String = Path.Combine(Path.GetTempPath(), "excel-" & Guid.NewGuid.ToString("N") & ".txt")
-                    File.WriteAllText(SheetFile, Workbooks.Items(Workbooks.Items.Count - 1).Worksheets(1).ToText())
+                    File.WriteAllText(SheetFile, Workbooks.Newest.Worksheets(1).ToText())
                     Console.WriteLine(SheetFile)
                 End If
             End Set
@@ -35,12 +30,11 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Workbooks
-        Friend ReadOnly Items As New List(Of Workbook)
+        Friend Newest As Workbook
 
         Public Function Add() As Workbook
-            Dim Book As New Workbook
-            Items.Add(Book)
-            Return Book
+            Newest = New Workbook
+            Return Newest
         End Function
     End Class
 

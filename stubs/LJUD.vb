@@ -68,7 +68,7 @@ Namespace LabJack.LabJackUD
         End Sub
 
         Public Shared Function OpenLabJack(DeviceType As DEVICE, ConnectionType As CONNECTION, Address As String, FirstFound As Boolean, ByRef Handle As Integer) As LJUDERROR
-            If String.IsNullOrEmpty(ProbeFile()) OrElse Not File.Exists(ProbeFile()) Then
+            If Not File.Exists(ProbeFile()) Then
                 Throw New IOException("LabJack: no " & DeviceType.ToString & " found on " & ConnectionType.ToString & " (" & LJUDERROR.LJ_NOT_FOUND.ToString & ")")
             End If
             LastHandle += 1
