@@ -69,6 +69,7 @@ Public Class frmMTestRFComputerDisplay
         UpdateWindow()
         J.Initialize(SE, M, MT, SFD)
         VL.Initialize(J, M)
+        SE.Initialize(S, J)
 
         TRD = New Threading.Thread(AddressOf trdtask)
         TRD.Start()

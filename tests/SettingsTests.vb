@@ -31,6 +31,27 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub SettingsBeforeConnectHoldTheSavedValues()
+        Probe.Write(1.0125)
+        Dim Main As frmMTestRFComputerDisplay = Program.Start(Sub(Saved)
+                                                                  Saved.Unit = "Gauss"
+                                                                  Saved.LimitValue = 3
+                                                                  Saved.LowPassWindow = 30
+                                                              End Sub)
+        Try
+            Main.SettingsWindowToolStripMenuItem.PerformClick()
+            Assert.Equal({"Gauss", "3", "30"}, {CStr(Main.SE.ComboBoxUnit.SelectedItem), CStr(Main.SE.NumericUpDownLimit.Value), Main.SE.txtLowPassSize.Text})
+            Main.SE.ComboBoxUnit.SelectedItem = "mT"
+            Main.SE.btnOK.PerformClick()
+            Main.ConnectToolStripMenuItem.PerformClick()
+            Dialogs.Pump(150)
+            Assert.Equal({"0.25", "mT"}, {Main.lblActual.Text, Main.lblDim.Text})
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub WindowSizeOutside1To40IsRefusedAndSoundNeeds20()
         Dim Main As frmMTestRFComputerDisplay = Program.Connected(1.0125, Sub(Saved) Saved.LowPassWindow = 20)
         Try
