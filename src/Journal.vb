@@ -17,7 +17,7 @@ Public Class Journal
     Dim PI As New PartIdent
     Public PartNrTX As String
     Dim CTX() As String = {"#", "Client #", "MaxN", "MaxS", "MaxAC", "Current", "Unit", "Mode", "Date & Time"}
-    Dim oExcel As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.Application()
+    Dim oExcel As Microsoft.Office.Interop.Excel.Application
     Dim oBook As Object
     Dim oSheet As Object
     Dim CA() As String = {"A", "B", "C", "D", "E", "F", "G", "H", "I"}
@@ -213,7 +213,11 @@ Public Class Journal
         For R = 0 To R0 - 1
             C = 0
             Do
-                CSV += DataList.Items(R).SubItems(C).Text
+                ' A field that holds the separator or a quote is quoted, its quotes doubled, so it
+                ' stays one column.
+                Dim Field As String = DataList.Items(R).SubItems(C).Text
+                If Field.Contains(CSV_Separator) Or Field.Contains("""") Then Field = """" + Field.Replace("""", """""") + """"
+                CSV += Field
                 If C < C0 Then CSV += CSV_Separator
                 C += 1
             Loop While C <= C0 - 1
@@ -225,6 +229,7 @@ Public Class Journal
     End Function
 
     Public Sub Save2xls()
+        If oExcel Is Nothing Then oExcel = New Microsoft.Office.Interop.Excel.Application()
         oBook = oExcel.Workbooks.Add
         oSheet = oBook.Worksheets(1)
         oSheet.Range("A1").Value = "#"

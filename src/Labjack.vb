@@ -55,7 +55,9 @@ Public Class Labjack
         Loop
 
         'start measurement
-        ReadWriteLJ()
+        ' A failed first read would leave DIN at zero, which reads as a version 2 probe in AC PEAK,
+        ' so it refuses the connection.
+        If Not ReadWriteLJ() Then Connected = False
     End Sub
 
     Function ReadWriteLJ() As Boolean

@@ -112,7 +112,7 @@ Public Class Settings
     End Sub
 
     Private Sub SetWindow()
-        WINDOW = Convert.ToInt32(txtLowPassSize.Text)
+        WINDOW = CInt(txtLowPassSize.Text)
     End Sub
 
     Private Sub SetSound()

@@ -313,7 +313,12 @@ Public Class frmMTestRFComputerDisplay
         ' Waits two filter windows before the first sample so the readings can settle. For
         ' example, WINDOW = 50 gives 100 ms.
         Thread.Sleep(SE.WINDOW * 2)
-        If Not (S.GetSample) Then LostConnection()
+        ' A failed first sample leaves the loop to LostConnection: its Retry starts the sampling
+        ' again through Connect, and Cancel leaves it stopped.
+        If Not (S.GetSample) Then
+            LostConnection()
+            Exit Sub
+        End If
         SE.FormatUpdate()
         ' Set last, so the loop starts only after the first sample and the format update.
         RunTRD = True

@@ -120,6 +120,8 @@ Public Class JournalTests
             Main.NoteReset()
             Program.Change(2.0625)
             Main.NoteReset()
+            ' Excel is started by the export, not with the journal.
+            Assert.Null(GetType(Journal).GetField("oExcel", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Main.J))
             Console.SetOut(Output)
             Main.J.BTN_OpenInXLS.PerformClick()
             Console.SetOut(Standard)

@@ -25,6 +25,10 @@ Public Class SettingsTests
             Main.SE.txtLowPassSize.Text = "10"
             Main.SE.btnCancel.PerformClick()
             Assert.Equal({"mT", "25"}, {Main.SE.UNIT, CStr(Main.SE.WINDOW)})
+            Main.SettingsWindowToolStripMenuItem.PerformClick()
+            Main.SE.txtLowPassSize.Text = "9."
+            Main.SE.btnOK.PerformClick()
+            Assert.Equal(9, Main.SE.WINDOW)
         Finally
             Main.Close()
         End Try
