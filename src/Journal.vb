@@ -167,8 +167,7 @@ Public Class Journal
     Private Sub DeleteOne(Entry As Integer)
         ' TD keeps the old array: DeleteAll's ReDim gives DataLVI a new one. Re-adding every row
         ' except Entry renumbers the rows from 1.
-        Dim TD(R0) As ListViewItem
-        TD = DataLVI
+        Dim TD() As ListViewItem = DataLVI
         DeleteAll()
         For R = 0 To TD.Length - 1
             If R <> Entry Then 'alle ausser der Ausgewählten
@@ -190,8 +189,7 @@ Public Class Journal
         SFD.FileName = "*.csv"
         SFD.DefaultExt = "csv"
         SFD.Filter = "csv files (*.csv)|*.csv|text files (*.txt)|*.txt"
-        Dim RESULT As DialogResult = SFD.ShowDialog()
-        If RESULT = DialogResult.OK Then
+        If SFD.ShowDialog() = DialogResult.OK Then
             Using filewriter As New System.IO.StreamWriter(SFD.FileName)
                 filewriter.Write(writecsv())
                 filewriter.Close()

@@ -31,14 +31,12 @@ Public Class MTest
     Public Const MODEPEAK As String = "AC PEAK"
     Dim i As Integer
     Public Function Initialize(LJ0 As Labjack) As Boolean
-        Dim ret As Boolean
         LJ = LJ0
         LJ.Initialize()
         If Not LJ.Connected Then Return False
         DINRead()
         If Not Version2 Then
-            ret = ConnectV1()
-            If Not ret Then
+            If Not ConnectV1() Then
                 LJ.Connected = False
                 Return False
             End If

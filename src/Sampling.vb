@@ -42,8 +42,7 @@ Public Class Sampling
         ' Zeroing needs the last eight-input average within 0.025 of 1; Cancel leaves ZRO
         ' unchanged.
         Do While Math.Abs(AIM - 1) > 0.025
-            Dim Autoo = MsgBox("Magnetic field too high, check probe environment", MsgBoxStyle.RetryCancel, "Error")
-            If Autoo = MsgBoxResult.Cancel Then
+            If MsgBox("Magnetic field too high, check probe environment", MsgBoxStyle.RetryCancel, "Error") = MsgBoxResult.Cancel Then
                 Exit Sub
             End If
         Loop
