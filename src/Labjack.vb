@@ -19,7 +19,8 @@ Public Class Labjack
     ''' </summary>
     Dim IOC() As Integer = {0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 15}
     Dim AR12(NC - 1) As Integer
-    Dim M_IN() As Integer = {10, 10, 10, 10, 10, 10, 10, 10, 30, 30, 30, 30, 40}
+    Dim M_IN() As Integer = {LJUD.IO.GET_AIN, LJUD.IO.GET_AIN, LJUD.IO.GET_AIN, LJUD.IO.GET_AIN, LJUD.IO.GET_AIN, LJUD.IO.GET_AIN, LJUD.IO.GET_AIN, LJUD.IO.GET_AIN,
+                             LJUD.IO.GET_DIGITAL_BIT, LJUD.IO.GET_DIGITAL_BIT, LJUD.IO.GET_DIGITAL_BIT, LJUD.IO.GET_DIGITAL_BIT, LJUD.IO.PUT_DIGITAL_BIT}
     Dim IO0(NC) As Double
     Dim AIN(NCA) As Double
     Dim DIN(NCD) As Double
@@ -68,7 +69,7 @@ Public Class Labjack
         ' The last request carries Connected as 1 or 0.
         IO0(OC) = Convert.ToUInt16(Connected)
         Try
-            LJUD.eAddGoGet(lngHandle, 13, M_IN, IOC, IO0, AR12, AR12, 0, AR12)
+            LJUD.eAddGoGet(lngHandle, NC, M_IN, IOC, IO0, AR12, AR12, 0, AR12)
         Catch ex As Exception
             ' On failure AIN and DIN keep their previous values.
             Return False
@@ -103,7 +104,7 @@ Public Class Labjack
         IO0(OC) = Convert.ToUInt16(Connected)
         ' A failure here is ignored so the pins are still reset and the driver closed.
         Try
-            LJUD.eAddGoGet(lngHandle, 13, M_IN, IOC, IO0, AR12, AR12, 0, AR12)
+            LJUD.eAddGoGet(lngHandle, NC, M_IN, IOC, IO0, AR12, AR12, 0, AR12)
         Catch ex As Exception
         End Try
 

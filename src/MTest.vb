@@ -19,7 +19,7 @@ Public Class MTest
     Public Const OVTX As String = "O/R"
     Public Const NA As String = "NA"
     Public Unit As String = ""
-    Dim DI(4) As Double
+    Dim DI(Labjack.NCD) As Double
     Public DeviceON As Boolean = False,
         ACMode As Boolean = False,
         RMSMode As Boolean = False,

@@ -10,7 +10,7 @@ Public Class Sampling
     Public REF As Single = 0
     Public ZRO As Single = 0
     Public UnitConversion As Single = 1
-    Dim AI(8) As Double
+    Dim AI(Labjack.NCA) As Double
     Dim AIM As Double
     Public Sub Initialize(LJ0 As Labjack, MT0 As MTest, M0 As Measure, SE0 As Settings)
         LJ = LJ0
@@ -26,10 +26,10 @@ Public Class Sampling
             If LJ.ReadWriteLJ = False Then Return False
             AI = LJ.ReadAIN
             AIM = 0
-            For COUNTER2 = 0 To 7
+            For COUNTER2 = 0 To Labjack.NCA - 1
                 AIM = AI(COUNTER2) + AIM
             Next COUNTER2
-            AIM = AIM / 8
+            AIM = AIM / Labjack.NCA
             ' Example: AIM 1.2, REF 1, PSA 10 and ZRO 0 add 2 to the running sum.
             VAL = MT.PSA * (Convert.ToSingle(AIM) - REF) - ZRO + VAL
         Next COUNTER1

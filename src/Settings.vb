@@ -83,7 +83,7 @@ Public Class Settings
                     DisplayFormat = DisplayFormat1
                 End If
             Case "mT"
-                UnitConversion = 0.12566
+                UnitConversion = MTest.CVAT
                 If WINDOW > WINDOWMAX Then
                     DisplayFormat = DisplayFormat3
                 Else
