@@ -23,7 +23,7 @@ Partial Class PartIdent
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.BxPartIdent = New System.Windows.Forms.GroupBox()
-        Me.lblWindowSize = New System.Windows.Forms.Label()
+        Me.lblPartNr = New System.Windows.Forms.Label()
         Me.txtPartNr = New System.Windows.Forms.TextBox()
         Me.btnOK = New System.Windows.Forms.Button()
         Me.BxPartIdent.SuspendLayout()
@@ -31,7 +31,7 @@ Partial Class PartIdent
         '
         'BxPartIdent
         '
-        Me.BxPartIdent.Controls.Add(Me.lblWindowSize)
+        Me.BxPartIdent.Controls.Add(Me.lblPartNr)
         Me.BxPartIdent.Controls.Add(Me.txtPartNr)
         Me.BxPartIdent.Location = New System.Drawing.Point(9, 12)
         Me.BxPartIdent.Name = "BxPartIdent"
@@ -40,14 +40,14 @@ Partial Class PartIdent
         Me.BxPartIdent.TabStop = False
         Me.BxPartIdent.Text = "Part Identification"
         '
-        'lblWindowSize
+        'lblPartNr
         '
-        Me.lblWindowSize.AutoSize = True
-        Me.lblWindowSize.Location = New System.Drawing.Point(16, 31)
-        Me.lblWindowSize.Name = "lblWindowSize"
-        Me.lblWindowSize.Size = New System.Drawing.Size(36, 13)
-        Me.lblWindowSize.TabIndex = 1
-        Me.lblWindowSize.Text = "Part #"
+        Me.lblPartNr.AutoSize = True
+        Me.lblPartNr.Location = New System.Drawing.Point(16, 31)
+        Me.lblPartNr.Name = "lblPartNr"
+        Me.lblPartNr.Size = New System.Drawing.Size(36, 13)
+        Me.lblPartNr.TabIndex = 1
+        Me.lblPartNr.Text = "Part #"
         '
         'txtPartNr
         '
@@ -87,7 +87,7 @@ Partial Class PartIdent
 
     End Sub
     Friend WithEvents BxPartIdent As System.Windows.Forms.GroupBox
-    Friend WithEvents lblWindowSize As System.Windows.Forms.Label
+    Friend WithEvents lblPartNr As System.Windows.Forms.Label
     Friend WithEvents txtPartNr As System.Windows.Forms.TextBox
     Friend WithEvents btnOK As System.Windows.Forms.Button
 End Class
