@@ -1,4 +1,3 @@
-Imports LJUDDotNet
 Public Class MTest
     Public frm As frmChooseUnit
     Public LJ As Labjack

@@ -1,4 +1,3 @@
-Imports LJUDDotNet
 Imports System.Math
 Public Class Measure
     Private SE As Settings
