@@ -28,7 +28,7 @@ Public Module Probe
     End Sub
 End Module
 
-''' <summary>Answers the dialogs that a job shows, from a timer on the test's thread.</summary>
+''' <summary>Answers the dialogs that the program shows, from a timer on the test's thread.</summary>
 Public Class Dialogs
     Implements IDisposable
     Private WithEvents Clock As New Timer With {.Interval = 50}
